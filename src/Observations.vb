@@ -181,10 +181,9 @@ Public Class Observations
                 lastindex = mTimeArray.Count - 1
                 fromJD = CDbl(mTimeArray(0))
                 high = CDbl(mTimeArray(lastindex))
-                ' Ceiling is applied to the span before dividing, and CInt then rounds to the
-                ' nearest integer. For example, span 10.3 and width 2 gives 11 / 2 = 5.5, which
-                ' becomes 6 bins.
-                nbrOfBins = CInt(Ceiling(high - fromJD) / binWidth)
+                ' The bins cover the whole span. For example, span 10.3 and width 2 gives
+                ' Ceiling(5.15) = 6 bins.
+                nbrOfBins = CInt(Ceiling((high - fromJD) / binWidth))
 
                 ReDim binCenter(nbrOfBins - 1)
                 ReDim sumValues(nbrOfBins - 1)
@@ -198,9 +197,10 @@ Public Class Observations
                 Next i
 
                 ' Determine the values for each bin
-                For i = 0 To lastindex - 1
+                For i = 0 To lastindex
                     index = CInt(Math.Floor((mTimeArray(i) - fromJD) / binWidth))
-                    If index >= nbrOfBins - 1 Then index = index - 1
+                    ' A point on the end of the span goes into the last bin.
+                    If index >= nbrOfBins Then index = nbrOfBins - 1
                     sumValues(index) += mDataArray(i)
                     sumNbr(index) += 1.0#
                 Next i

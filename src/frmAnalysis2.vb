@@ -639,8 +639,8 @@ Public Class frmAnalysis2
     End Sub
 
     Private Sub chartRENTETEC_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartRENTETEC.MouseUp
-        Static m_last_row4 As Integer
-        Static m_last_col4 As Integer
+        Static m_last_row4 As Integer = -1
+        Static m_last_col4 As Integer = -1
 
         Try
             Dim row As Integer, col As Integer, x As Double, y As Double, period As Double, amp As Double
@@ -657,9 +657,9 @@ Public Class frmAnalysis2
                 period = 1 / y
             End If
 
-            ' A new label appears only when both the row and the column differ from the last
+            ' A new label appears only when the row or the column differs from the last
             ' labelled cell, and both are zero or more.
-            If m_last_row4 <> row And m_last_col4 <> col And row > -1 And col > -1 Then
+            If (m_last_row4 <> row Or m_last_col4 <> col) And row > -1 And col > -1 Then
 
                 Dim oLabel As C1.Win.C1Chart3D.Chart3DLabel = chartRENTETEC.ChartLabels.AddNewLabel()
 

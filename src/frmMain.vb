@@ -155,6 +155,8 @@ Public Class frmMain
                     lChild.ShowResults()
                     Me.cmdViewReults.Enabled = True
                     Me.cmdViewMaxFreq.Enabled = True
+                    Dim lProgress As New frmProgress
+                    lProgress.ShowDialog(Me)
                 End If
             End If
         Catch lEx As Exception

@@ -56,7 +56,7 @@ Public Class frmViewResults
     End Sub
 
     Private Sub ShowAll()
-        Dim numVals As Integer = mAnalysis.CurrentResults.Times.GetUpperBound(0)
+        Dim numVals As Integer = mAnalysis.CurrentResults.Times.GetLength(0)
         flexResults.Rows.Count = numVals + 1
         flexResults.Rows.Fixed = 1
         ' Clears the designer columns so the added columns take indices 0, 1 and 2 in the
@@ -78,8 +78,8 @@ Public Class frmViewResults
         col.Width = Me.Width / 3
         flexResults.Item(0, 2) = "RENTETEC"
 
-        ' Row i shows element i-1, so rows 1 to numVals cover indices 0 to the upper bound
-        ' minus one. An upper bound of 100 gives 101 rows: the header plus 100 values.
+        ' Row i shows element i-1, so rows 1 to numVals cover every value: 100 values give
+        ' 101 rows, the header plus 100 values.
         For i As Integer = 1 To numVals
             ' Values are stored as text with at least one integer digit and four decimals:
             ' 2450000.5 becomes "2450000.5000".
@@ -91,7 +91,7 @@ Public Class frmViewResults
     End Sub
 
     Private Sub ShowMainFreq()
-        Dim numVals As Integer = mAnalysis.CurrentResults.MaxTimes.GetUpperBound(0)
+        Dim numVals As Integer = mAnalysis.CurrentResults.MaxTimes.GetLength(0)
         flexResults.Rows.Count = numVals + 1
         flexResults.Rows.Fixed = 1
         flexResults.Cols.Count = 0
@@ -115,7 +115,7 @@ Public Class frmViewResults
         flexResults.Item(0, 3) = "Main Amplitude"
 
         ' MaxPeriod and MaxAmp are read at the same index, so each needs at least as many
-        ' elements as the upper bound of MaxTimes.
+        ' elements as MaxTimes.
         For i As Integer = 1 To numVals
             flexResults.Item(i, 0) = Format(mAnalysis.CurrentResults.MaxTimes(i - 1), "#0.0000")
             ' Zero or negative periods show "-"; a period of 0.25 shows the frequency
