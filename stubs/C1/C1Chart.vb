@@ -38,6 +38,9 @@ Namespace C1.Win.C1Chart
         Inherits ZedGraphControl
 
         Private mDirty As Boolean = True
+        ' Corners of the zoom rectangle while the left button is dragged.
+        Private mDragStart As Point?
+        Private mDragEnd As Point
 
         Public ReadOnly Property ChartGroups As ChartGroupsCollection
         Public ReadOnly Property ChartArea As Area
@@ -50,6 +53,9 @@ Namespace C1.Win.C1Chart
             ChartArea = New Area(Me)
             ChartLabels = New ChartLabels(Me)
             IsShowContextMenu = False
+            ' ZedGraph draws its own zoom frame through gdi32, which Mono lacks: the drag is done here.
+            IsEnableHZoom = False
+            IsEnableVZoom = False
             PanModifierKeys = Keys.Shift
             GraphPane.XAxis.Title.IsVisible = False
             GraphPane.YAxis.Title.IsVisible = False
@@ -57,6 +63,18 @@ Namespace C1.Win.C1Chart
             GraphPane.XAxis.Scale.MagAuto = False
             GraphPane.YAxis.Scale.MagAuto = False
         End Sub
+
+        ''' <summary>ZedGraph hides Control.MouseUp behind an event of its own; this one is raised on every release.</summary>
+        Public Shadows Custom Event MouseUp As MouseEventHandler
+            AddHandler(ByVal value As MouseEventHandler)
+                AddHandler DirectCast(Me, Control).MouseUp, value
+            End AddHandler
+            RemoveHandler(ByVal value As MouseEventHandler)
+                RemoveHandler DirectCast(Me, Control).MouseUp, value
+            End RemoveHandler
+            RaiseEvent(ByVal sender As Object, ByVal e As MouseEventArgs)
+            End RaiseEvent
+        End Event
 
         ''' <summary>Brings back the full view after a zoom or a move.</summary>
         Public Sub Reset()
@@ -113,6 +131,49 @@ Namespace C1.Win.C1Chart
             Sync()
             GraphPane.Title.Text = Header.Text
             MyBase.OnPaint(e)
+            If mDragStart.HasValue Then
+                Using pen As New Pen(Color.Gray) With {.DashStyle = Drawing2D.DashStyle.Dash}
+                    Dim a As Point = mDragStart.Value
+                    e.Graphics.DrawRectangle(pen, Math.Min(a.X, mDragEnd.X), Math.Min(a.Y, mDragEnd.Y), Math.Abs(a.X - mDragEnd.X), Math.Abs(a.Y - mDragEnd.Y))
+                End Using
+            End If
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            If e.Button = MouseButtons.Left AndAlso ModifierKeys = Keys.None AndAlso GraphPane.Chart.Rect.Contains(e.Location) Then
+                mDragStart = e.Location
+                mDragEnd = e.Location
+            End If
+        End Sub
+
+        Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
+            MyBase.OnMouseMove(e)
+            If mDragStart.HasValue Then
+                mDragEnd = e.Location
+                Invalidate()
+            End If
+        End Sub
+
+        ''' <summary>A left-button drag zooms to the dragged rectangle.</summary>
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            If mDragStart.HasValue Then
+                Dim a As Point = mDragStart.Value
+                mDragStart = Nothing
+                If Math.Abs(e.X - a.X) > 3 AndAlso Math.Abs(e.Y - a.Y) > 3 Then
+                    Dim x1, y1, x2, y2 As Double
+                    GraphPane.ZoomStack.Push(GraphPane, ZoomState.StateType.Zoom)
+                    GraphPane.ReverseTransform(a, x1, y1)
+                    GraphPane.ReverseTransform(e.Location, x2, y2)
+                    GraphPane.XAxis.Scale.Min = Math.Min(x1, x2)
+                    GraphPane.XAxis.Scale.Max = Math.Max(x1, x2)
+                    GraphPane.YAxis.Scale.Min = Math.Min(y1, y2)
+                    GraphPane.YAxis.Scale.Max = Math.Max(y1, y2)
+                    GraphPane.AxisChange()
+                End If
+                Invalidate()
+            End If
+            MyBase.OnMouseUp(e)
         End Sub
     End Class
 

@@ -143,14 +143,14 @@ Namespace C1.Win.C1Chart3D
                 If Not label.Visible OrElse i < 0 OrElse j < 0 OrElse i >= nx OrElse j >= ny Then Continue For
                 Dim pt As New PointF(r.Left + (i + 0.5F) * cw, r.Bottom - (j + 0.5F) * ch)
                 Dim size As SizeF = gr.MeasureString(label.Text, Font)
-                Dim box As New RectangleF(pt.X + label.Offset, pt.Y - size.Height / 2, size.Width, size.Height)
+                Dim box As New RectangleF(pt.X + label.Offset, pt.Y - size.Height / 2, size.Width + 4, size.Height)
                 If box.Right > Width Then box.X = pt.X - label.Offset - size.Width
                 Using b As New SolidBrush(ChartLabels.DefaultStyle.BackColor)
                     gr.FillRectangle(b, box)
                 End Using
                 gr.DrawRectangle(Pens.Black, box.X, box.Y, box.Width, box.Height)
                 gr.DrawLine(Pens.Black, pt, New PointF(If(box.X > pt.X, box.X, box.Right), pt.Y))
-                gr.DrawString(label.Text, Font, Brushes.Black, box.Location)
+                gr.DrawString(label.Text, Font, Brushes.Black, box.X + 2, box.Y)
             Next
         End Sub
     End Class

@@ -46,7 +46,7 @@ Namespace C1.Win.C1FlexGrid
             End Get
             Set(ByVal value As Object)
                 Values(New Point(col, row)) = value
-                If row < View.RowCount AndAlso col < View.ColumnCount Then View.InvalidateCell(col, row)
+                View.Invalidate()
             End Set
         End Property
 
