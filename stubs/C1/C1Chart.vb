@@ -116,10 +116,12 @@ Namespace C1.Win.C1Chart
             pane.GraphObjList.Clear()
             Dim dxPerPixel As Double = 0
             If pane.Chart.Rect.Width > 0 Then dxPerPixel = (pane.XAxis.Scale.Max - pane.XAxis.Scale.Min) / pane.Chart.Rect.Width
+            Dim seriesList As ChartDataSeriesCollection = ChartGroups(0).ChartData.SeriesList
             For Each label As Label In ChartLabels.LabelsCollection
-                Dim series As ChartDataSeries = ChartGroups(0).ChartData.SeriesList(label.AttachMethodData.SeriesIndex)
+                If Not label.Visible OrElse label.AttachMethodData.SeriesIndex >= seriesList.Count Then Continue For
+                Dim series As ChartDataSeries = seriesList(label.AttachMethodData.SeriesIndex)
                 Dim i As Integer = label.AttachMethodData.PointIndex
-                If Not label.Visible OrElse i < 0 OrElse i >= series.X.Values.Length Then Continue For
+                If i < 0 OrElse i >= series.X.Values.Length Then Continue For
                 Dim text As New TextObj(label.Text.Replace(vbCr, ""), series.X.Values(i) + label.Offset * dxPerPixel, series.Y.Values(i), CoordType.AxisXYScale, AlignH.Left, AlignV.Center)
                 text.FontSpec.Size = 9
                 text.FontSpec.Fill = New Fill(ChartLabels.DefaultLabelStyle.BackColor)

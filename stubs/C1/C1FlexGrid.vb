@@ -2,11 +2,12 @@
 ' values itself and shows them in a DataGridView; the first Rows.Fixed rows are header rows.
 Namespace C1.Win.C1FlexGrid
 
+    ''' <summary>Keeps the grid's style definition; the view draws with its own styles.</summary>
     Public Class CellStyleCollection
-        Public ReadOnly Property Definition As String
+        Private ReadOnly mDefinition As String
 
         Public Sub New(ByVal definition As String)
-            Me.Definition = definition
+            mDefinition = definition
         End Sub
     End Class
 
