@@ -54,12 +54,11 @@ Namespace C1.Win.C1Chart3D
             BackColor = Color.White
         End Sub
 
-        ''' <summary>Puts the chart's picture on the clipboard.</summary>
+        ''' <summary>Puts the chart's picture on the clipboard, which owns it from then on: Mono reads it only when it is pasted.</summary>
         Public Sub SaveImage(ByVal format As Imaging.ImageFormat)
-            Using bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
-                DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-                Clipboard.SetImage(bmp)
-            End Using
+            Dim bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
+            DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+            Clipboard.SetImage(bmp)
         End Sub
 
         Friend ReadOnly Property Grid As Chart3DDataSetGrid
