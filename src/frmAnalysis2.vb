@@ -497,7 +497,7 @@ Public Class frmAnalysis2
         ' This keeps the last labelled point between clicks. Labels are cleared before the check,
         ' so a second click on the same point leaves it unlabelled until a different point is
         ' clicked.
-        Static m_last_rect_coord1 As Integer
+        Static m_last_rect_coord1 As Integer = -1
         Try
             Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
             ' The value returned in nSeriesIndex is used below as the point index into Times and
@@ -528,7 +528,7 @@ Public Class frmAnalysis2
     End Sub
 
     Private Sub chartAmplitude_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartAmplitude.MouseUp
-        Static m_last_rect_coord2 As Integer
+        Static m_last_rect_coord2 As Integer = -1
         Try
             Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
             chartAmplitude.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)
@@ -554,7 +554,7 @@ Public Class frmAnalysis2
         End Try
     End Sub
     Private Sub chartFreq_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartFreq.MouseUp
-        Static m_last_rect_coord3 As Integer
+        Static m_last_rect_coord3 As Integer = -1
         Try
             Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
             chartFreq.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)
@@ -587,7 +587,7 @@ Public Class frmAnalysis2
 
     End Sub
     Private Sub chartPeriod_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartPeriod.MouseUp
-        Static m_last_rect_coord4 As Integer
+        Static m_last_rect_coord4 As Integer = -1
         Try
             Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
             chartPeriod.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)

@@ -135,6 +135,19 @@ Public Class AnalysisTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LightCurveClickLabelsTheFirstPoint()
+        Dim analysis As AnalysisContainer = NewAnalysis({2450001, 2450002, 2450003}, {8, 9, 10})
+        Using window As New frmAnalysis2 With {.Analysis = analysis}
+            window.Show()
+            Dim chart As C1.Win.C1Chart.C1Chart = window.chartObs
+
+            Raise(window, "chartObs_MouseUp", ClickOn(chart, 0))
+            Assert.Equal(1, chart.ChartLabels.LabelsCollection.Count)
+            Assert.Contains("2450001.0000", chart.ChartLabels.LabelsCollection(0).Text)
+        End Using
+    End Sub
+
     ''' <summary>A left click on a point of the contour chart that lies in the cell (timeIndex, freqIndex).</summary>
     Private Shared Function ClickOn(ByVal chart As C1Chart3D, ByVal timeIndex As Integer, ByVal freqIndex As Integer) As MouseEventArgs
         For x As Integer = 0 To chart.Width Step 4
@@ -145,6 +158,18 @@ Public Class AnalysisTests
             Next
         Next
         Throw New InvalidOperationException("no such cell")
+    End Function
+
+    ''' <summary>A left click on the point of a 2-D chart with the given index.</summary>
+    Private Shared Function ClickOn(ByVal chart As C1.Win.C1Chart.C1Chart, ByVal pointIndex As Integer) As MouseEventArgs
+        For x As Integer = 0 To chart.Width Step 2
+            For y As Integer = 0 To chart.Height Step 2
+                Dim group, point, series As Integer
+                chart.ChartGroups.Group0.CoordToDataIndex(x, y, C1.Win.C1Chart.CoordinateFocusEnum.YCoord, group, point, series)
+                If point = pointIndex Then Return New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+            Next
+        Next
+        Throw New InvalidOperationException("no such point")
     End Function
 
 End Class
