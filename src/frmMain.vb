@@ -74,7 +74,7 @@ Public Class frmMain
             lAnalysis.Name = InputBox("Please Enter the Name of the Analysis Object", "WinRENTETEC")
 
             OFD.Filter = "Text Files (*.txt)|*.txt|Data Files (*.dat)|*.dat|All Files (*.*)|*.*"
-            OFD.DefaultExt = OFD.Filter
+            OFD.DefaultExt = "txt"
             OFD.Title = "Select Data File"
             If OFD.ShowDialog = DialogResult.OK Then
                 lAnalysis.Observations = New Observations
@@ -100,6 +100,7 @@ Public Class frmMain
                         frmDataImport = Nothing
                     End If
                 End If
+                lReader.Close()
 
 
                 If success Then
@@ -169,12 +170,13 @@ Public Class frmMain
     Private Sub cmdOpenAnalysis_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles cmdOpenAnalysis.Click
         Try
             OFD.Filter = "Analysis Files (*.rentetec)|*.rentetec|All Files (*.*)|*.*"
-            OFD.DefaultExt = OFD.Filter
+            OFD.DefaultExt = "rentetec"
             OFD.Title = "Open Exsisting Analysis"
             If OFD.ShowDialog = DialogResult.OK Then
                 Cursor.Current = Cursors.WaitCursor
-                Dim lStream As System.IO.Stream = New System.IO.FileStream(OFD.FileName, FileMode.Open)
+                Dim lStream As System.IO.Stream = New System.IO.MemoryStream(File.ReadAllBytes(OFD.FileName))
                 Dim lBin As System.Runtime.Serialization.IFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                lBin.Binder = New AnalysisFileBinder()
                 Dim lAnalysis As AnalysisContainer = DirectCast(lBin.Deserialize(lStream), AnalysisContainer)
                 lStream.Close()
 
@@ -211,10 +213,10 @@ Public Class frmMain
                 SFD.DefaultExt = "rentetec"
                 SFD.FileName = lChild.Analysis.Name + ".rentetec"
                 If SFD.ShowDialog() = DialogResult.OK Then
-                    Dim lStream As System.IO.Stream = New System.IO.FileStream(SFD.FileName, FileMode.Create)
+                    Dim lStream As New System.IO.MemoryStream
                     Dim lBin As System.Runtime.Serialization.IFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
                     lBin.Serialize(lStream, lChild.Analysis)
-                    lStream.Close()
+                    File.WriteAllBytes(SFD.FileName, lStream.ToArray())
                 End If
             End If
         Catch lEx As Exception

@@ -97,10 +97,16 @@ Public Class AnalysisTests
         Dim analysis As AnalysisContainer = NewAnalysis({1, 2, 3}, {4, 5, 6})
         analysis.CurrentResults = GridResults("kept")
         analysis.ResultHistory.Add("kept", GridResults("kept"))
-        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New AnalysisFileBinder()}
         Dim stream As New MemoryStream
         formatter.Serialize(stream, analysis)
         stream.Position = 0
+
+        ' A file that holds anything but an analysis is refused before its objects are made.
+        Dim other As New MemoryStream
+        formatter.Serialize(other, New List(Of String) From {"text"})
+        other.Position = 0
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Function() formatter.Deserialize(other))
 
         Dim reopened As AnalysisContainer = DirectCast(formatter.Deserialize(stream), AnalysisContainer)
         Using window As New frmAnalysis2 With {.Analysis = reopened}
