@@ -311,6 +311,9 @@ Public Class frmAnalysis2
 
                 If fInfo.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     If fInfo.ResultName.Length > 0 Then
+                        ' A name that another kept result has is refused before the list or the
+                        ' history changes, as Keep refuses it.
+                        If fInfo.ResultName <> mAnalysis.CurrentResults.Name And mAnalysis.ResultHistory.ContainsKey(fInfo.ResultName) Then Throw New ArgumentException("A result named " & fInfo.ResultName & " is kept already.")
                         ' RemoveAt, Insert and SelectedIndex all raise SelectedIndexChanged.
                         ' Without the flag, the handler would look up the new name in
                         ' ResultHistory before it has been added there.

@@ -77,13 +77,22 @@ Public Class AnalysisTests
             Assert.Equal(2, window.lbHistory.Items.Count)
             Assert.Equal("second", window.lbHistory.SelectedItem)
 
+            ' A name that another kept result has is refused with an error, and nothing changes.
+            Assert.Equal(1, RenameTo(window, "first"))
+            Assert.Equal({"first", "second"}, window.lbHistory.Items.Cast(Of String)())
+            Assert.Equal("second", CType(analysis.ResultHistory("second"), Results).Name)
+
+            Assert.Equal(0, RenameTo(window, "third"))
+            Assert.Equal({"first", "third"}, window.lbHistory.Items.Cast(Of String)())
+            Assert.False(analysis.ResultHistory.ContainsKey("second"))
+
             window.lbHistory.SelectedItem = "first"
             Assert.Equal("first", analysis.CurrentResults.Name)
             Assert.NotSame(analysis.ResultHistory("first"), analysis.CurrentResults)
 
             window.btnDelete.PerformClick()
             Assert.False(analysis.ResultHistory.ContainsKey("first"))
-            Assert.Equal("second", analysis.CurrentResults.Name)
+            Assert.Equal("third", analysis.CurrentResults.Name)
 
             window.btnDelete.PerformClick()
             Assert.Equal(0, analysis.ResultHistory.Count)
@@ -153,6 +162,27 @@ Public Class AnalysisTests
             Assert.Contains("2450001.0000", chart.ChartLabels.LabelsCollection(0).Text)
         End Using
     End Sub
+
+    ''' <summary>Clicks Rename and gives the name in the dialog; returns how many error boxes were shown.</summary>
+    Private Shared Function RenameTo(ByVal window As frmAnalysis2, ByVal name As String) As Integer
+        Dim errors As Integer
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each form As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf form Is frmResultInfo AndAlso form.Visible Then
+                                               CType(form, frmResultInfo).ResultName = name
+                                               CType(form, frmResultInfo).btnOK.PerformClick()
+                                           ElseIf form.Modal AndAlso form.Visible Then
+                                               errors += 1
+                                               form.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            window.btnRename.PerformClick()
+        End Using
+        Return errors
+    End Function
 
     ''' <summary>A left click on a point of the contour chart that lies in the cell (timeIndex, freqIndex).</summary>
     Private Shared Function ClickOn(ByVal chart As C1Chart3D, ByVal timeIndex As Integer, ByVal freqIndex As Integer) As MouseEventArgs
