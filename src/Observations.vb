@@ -331,13 +331,14 @@ Public Class Observations
                 ' Most files puts an explizit "end of data" sign at the end of the date. So look for it
                 If line = "**END**" Then Exit Do
 
-                data = Trim(line.Substring(timePosStart, timePosEnd - timePosStart))
-                ' An unreadable column becomes 0 instead of dropping the line, which keeps time
-                ' and data paired.
+                data = Trim(Mid(line, timePosStart + 1, timePosEnd - timePosStart + 1))
+                ' Both positions are included. Mid takes what the line holds of a column, so an
+                ' unreadable or missing column becomes 0 instead of dropping the line, which keeps
+                ' time and data paired.
                 RemoveStrings(data)
                 mTimeArray.Add(Util.ToDbl(data))
 
-                data = Trim(line.Substring(dataPosStart, dataPosEnd - dataPosStart))
+                data = Trim(Mid(line, dataPosStart + 1, dataPosEnd - dataPosStart + 1))
                 RemoveStrings(data)
                 mDataArray.Add(Util.ToDbl(data))
 

@@ -77,7 +77,7 @@ Public Class Util
          ' ReadToEnd leaves the reader at its end, so callers must reopen or rewind it before
          ' reading data.
          Dim astr As String = input.ReadToEnd
-         If astr.IndexOf("**BEGIN**") > 0 And astr.IndexOf("**END**") > 0 Then
+         If astr.IndexOf("**BEGIN**") >= 0 And astr.IndexOf("**END**") >= 0 Then
             Return True
          Else
             Return False

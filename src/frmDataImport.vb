@@ -118,9 +118,9 @@ Partial Public Class frmDataImport
                 If Me.txtInput.SelectionLength > 0 Then
 
                     mtxtStart.Text = txtInput.SelectionStart
-                    ' The end is exclusive: selecting 3 characters from index 5 gives start 5 and
-                    ' end 8.
-                    mtxtEnd.Text = txtInput.SelectionStart + txtInput.SelectionLength
+                    ' The end is the last selected character: selecting 3 characters from index 5
+                    ' gives start 5 and end 7.
+                    mtxtEnd.Text = txtInput.SelectionStart + txtInput.SelectionLength - 1
                 Else
                     mtxtStart.Text = ""
                     mtxtEnd.Text = ""

@@ -45,9 +45,9 @@ Public Class FormsTests
             import.txtInput.Select(19, 3)
             Raise(import, "tmrSelectionChanged_Tick", EventArgs.Empty)
             Assert.Equal("3", import.txtTimeStart.Text)
-            Assert.Equal("13", import.txtTimeEnd.Text)
+            Assert.Equal("12", import.txtTimeEnd.Text)
             Assert.Equal("19", import.txtDataStart.Text)
-            Assert.Equal("22", import.txtDataEnd.Text)
+            Assert.Equal("21", import.txtDataEnd.Text)
 
             Dim obs As New Observations
             Assert.True(obs.ReadFromFile(path, import.TimePosStart, import.TimePosEnd, import.DataPosStart, import.DataPosEnd, False))

@@ -24,16 +24,22 @@ Public Class ObservationsTests
         Dim path As String = TempFile("Observations of a star", "**BEGIN**",
                                       "star name and observer code2450000.1234 7.250 ",
                                       "star name and observer code2450001.5000 7.4<  ",
+                                      "star name and observer code2450002.12345  7.251",
                                       "**END**", "2450009.0000 9.9")
         Using reader As New StreamReader(path)
+            Assert.True(Util.AAVSOFormat(reader))
+        End Using
+        ' The marker may be the first text that the reader has left, as after a one-line header.
+        Using reader As New StreamReader(TempFile("**BEGIN**", "**END**"))
             Assert.True(Util.AAVSOFormat(reader))
         End Using
 
         Dim obs As New Observations
         Assert.True(obs.ReadFromFile(path, 27, 39, 40, 46, True))
 
-        Assert.Equal(New Double() {2450000.1234, 2450001.5}, obs.Times)
-        Assert.Equal(New Double() {7.25, 7.4}, obs.Data)
+        ' The columns take in their last characters, 39 and 46.
+        Assert.Equal(New Double() {2450000.1234, 2450001.5, 2450002.12345}, obs.Times)
+        Assert.Equal(New Double() {7.25, 7.4, 7.251}, obs.Data)
     End Sub
 
     <Fact>
