@@ -189,4 +189,9 @@ Partial Public Class frmDataImport
             Me.Close()
         End If
     End Sub
+
+    Private Sub frmDataImport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' Every way out of the dialog passes here, so the file is let go however it closes.
+        If Not mInputFile Is Nothing Then mInputFile.Close()
+    End Sub
 End Class

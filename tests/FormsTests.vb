@@ -53,6 +53,10 @@ Public Class FormsTests
             Assert.True(obs.ReadFromFile(path, import.TimePosStart, import.TimePosEnd, import.DataPosStart, import.DataPosEnd, False))
             Assert.Equal({2450000.25, 2450001.5}, obs.Times)
             Assert.Equal({7.5, 7.8}, obs.Data)
+
+            ' Once the dialog is closed, the file is no longer held open.
+            import.btnSetDataColumn.PerformClick()
+            File.Open(path, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         End Using
     End Sub
 
