@@ -61,15 +61,15 @@ Public Class Observations
     ''' Needs at least one loaded observation. It is the first value read, so it is the earliest
     ''' time only when the file is sorted by time.
     ''' </summary>
-    Public ReadOnly Property FromJD() As Single
+    Public ReadOnly Property FromJD() As Double
         Get
-            Return CSng(mTimeArray(0))
+            Return CDbl(mTimeArray(0))
         End Get
     End Property
 
-    Public ReadOnly Property ToJD() As Single
+    Public ReadOnly Property ToJD() As Double
         Get
-            Return CSng(mTimeArray(mTimeArray.Count - 1))
+            Return CDbl(mTimeArray(mTimeArray.Count - 1))
         End Get
     End Property
 
@@ -354,6 +354,7 @@ Public Class Observations
             ReadFromFile = True
 
         Catch ex As Exception
+            If Not stream Is Nothing Then stream.Close()
             Util.ShowError(ex)
         End Try
 

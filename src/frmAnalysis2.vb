@@ -267,6 +267,7 @@ Public Class frmAnalysis2
         f.Analysis = Analysis
         f.RENTETECData = mRENTETEC
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub btnKeep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKeep.Click
@@ -409,7 +410,7 @@ Public Class frmAnalysis2
 
             .ChartArea.PlotArea.BackColor = Color.FromArgb(250, 250, 250)
             CType(.ChartArea.AxisX.GridMajor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(230, 230, 230)
-            CType(.ChartArea.AxisY.GridMajor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
+            CType(.ChartArea.AxisX.GridMajor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
             .ChartArea.AxisX.GridMajor.Visible = True
             CType(.ChartArea.AxisX.GridMinor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(240, 240, 240)
             CType(.ChartArea.AxisX.GridMinor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
@@ -422,7 +423,7 @@ Public Class frmAnalysis2
             CType(.ChartArea.AxisY.GridMajor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
             .ChartArea.AxisY.GridMajor.Visible = True
             CType(.ChartArea.AxisY.GridMinor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(240, 240, 240)
-            CType(.ChartArea.AxisX.GridMinor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
+            CType(.ChartArea.AxisY.GridMinor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
             .ChartArea.AxisY.GridMinor.Visible = True
             .ChartArea.AxisY.Thickness = 1
             ' The Y axis is reversed because smaller magnitudes are brighter, so brighter
