@@ -55,7 +55,7 @@ Public Class Results
         Set(ByVal Value As Double())
             ' Stores the caller's array reference, not a copy, so later changes to that array also
             ' appear here.
-            mTimes = CType(Value, Double())
+            mTimes = Value
         End Set
     End Property
 
@@ -64,7 +64,7 @@ Public Class Results
             Return mFreqs
         End Get
         Set(ByVal Value As Double())
-            mFreqs = CType(Value, Double())
+            mFreqs = Value
         End Set
     End Property
 
@@ -73,7 +73,7 @@ Public Class Results
             Return mRENTETEC
         End Get
         Set(ByVal Value As Double())
-            mRENTETEC = CType(Value, Double())
+            mRENTETEC = Value
         End Set
     End Property
 
@@ -82,7 +82,7 @@ Public Class Results
             Return mMaxTimes
         End Get
         Set(ByVal Value As Double())
-            mMaxTimes = CType(Value, Double())
+            mMaxTimes = Value
         End Set
     End Property
 
@@ -91,7 +91,7 @@ Public Class Results
             Return mMaxRENTETEC
         End Get
         Set(ByVal Value As Double())
-            mMaxRENTETEC = CType(Value, Double())
+            mMaxRENTETEC = Value
         End Set
     End Property
 
@@ -100,7 +100,7 @@ Public Class Results
             Return mMaxPeriod
         End Get
         Set(ByVal Value As Double())
-            mMaxPeriod = CType(Value, Double())
+            mMaxPeriod = Value
         End Set
     End Property
 
@@ -109,7 +109,7 @@ Public Class Results
             Return mMaxFreq
         End Get
         Set(ByVal Value As Double())
-            mMaxFreq = CType(Value, Double())
+            mMaxFreq = Value
         End Set
     End Property
 
@@ -118,7 +118,7 @@ Public Class Results
             Return mMaxAmp
         End Get
         Set(ByVal Value As Double())
-            mMaxAmp = CType(Value, Double())
+            mMaxAmp = Value
         End Set
     End Property
 

@@ -26,7 +26,7 @@ Public Class Util
          pNumber = pNumber.Replace(Definitions.WrongDecSep, Definitions.DecSep)
          Return CType(pNumber, Single)
       Catch ex As Exception
-         Return CType(0, Single)
+         Return 0
       End Try
    End Function
 
@@ -35,7 +35,7 @@ Public Class Util
          pNumber = pNumber.Replace(Definitions.WrongDecSep, Definitions.DecSep)
          Return CType(pNumber, Double)
       Catch ex As Exception
-         Return CType(0, Double)
+         Return 0
       End Try
    End Function
 
@@ -44,7 +44,7 @@ Public Class Util
          pNumber = pNumber.Replace(Definitions.WrongDecSep, Definitions.DecSep)
          Return CType(pNumber, Short)
       Catch ex As Exception
-         Return CType(0, Short)
+         Return 0
       End Try
    End Function
 
@@ -153,7 +153,7 @@ seppstr:
       ' Rewind so deserialization starts at the first byte.
       ms.Seek(0, IO.SeekOrigin.Begin)
 
-      Dim copiedObject As Object = CType(bf.Deserialize(ms), Object)
+      Dim copiedObject As Object = bf.Deserialize(ms)
       ms.Close()
       Return copiedObject
 

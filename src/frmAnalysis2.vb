@@ -409,21 +409,21 @@ Public Class frmAnalysis2
             .Header.Text = "Light Curve"
 
             .ChartArea.PlotArea.BackColor = Color.FromArgb(250, 250, 250)
-            CType(.ChartArea.AxisX.GridMajor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(230, 230, 230)
-            CType(.ChartArea.AxisX.GridMajor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
+            .ChartArea.AxisX.GridMajor.Color = Color.FromArgb(230, 230, 230)
+            .ChartArea.AxisX.GridMajor.Pattern = LinePatternEnum.Solid
             .ChartArea.AxisX.GridMajor.Visible = True
-            CType(.ChartArea.AxisX.GridMinor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(240, 240, 240)
-            CType(.ChartArea.AxisX.GridMinor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
+            .ChartArea.AxisX.GridMinor.Color = Color.FromArgb(240, 240, 240)
+            .ChartArea.AxisX.GridMinor.Pattern = LinePatternEnum.Solid
             .ChartArea.AxisX.GridMinor.Visible = True
             .ChartArea.AxisX.Thickness = 1
             .ChartArea.AxisX.Font = New Font("Microsoft Sans Serif", 7)
 
 
-            CType(.ChartArea.AxisY.GridMajor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(230, 230, 230)
-            CType(.ChartArea.AxisY.GridMajor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
+            .ChartArea.AxisY.GridMajor.Color = Color.FromArgb(230, 230, 230)
+            .ChartArea.AxisY.GridMajor.Pattern = LinePatternEnum.Solid
             .ChartArea.AxisY.GridMajor.Visible = True
-            CType(.ChartArea.AxisY.GridMinor, C1.Win.C1Chart.ChartLineStyle).Color = Color.FromArgb(240, 240, 240)
-            CType(.ChartArea.AxisY.GridMinor, C1.Win.C1Chart.ChartLineStyle).Pattern = LinePatternEnum.Solid
+            .ChartArea.AxisY.GridMinor.Color = Color.FromArgb(240, 240, 240)
+            .ChartArea.AxisY.GridMinor.Pattern = LinePatternEnum.Solid
             .ChartArea.AxisY.GridMinor.Visible = True
             .ChartArea.AxisY.Thickness = 1
             ' The Y axis is reversed because smaller magnitudes are brighter, so brighter

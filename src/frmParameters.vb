@@ -258,7 +258,7 @@ Public Class frmParameters
         Dim N As Short
         ' 0.434294482 is log10(e), so N is the decimal exponent; a zero or negative number makes
         ' the conversion throw.
-        N = CShort(Int(0.434294482 * Math.Log(CDbl(number))))
+        N = CShort(Int(0.434294482 * Math.Log(number)))
         number = number / (10 ^ N)
 
         If (number > 10) Or (number < 1) Then
