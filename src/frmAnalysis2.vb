@@ -477,11 +477,9 @@ Public Class frmAnalysis2
             Dim parent As frmMain = CType(Me.MdiParent, frmMain)
 
             Dim dX As Double, dY As Double
-            ' The out arguments are crossed over here and in the text below, so dY holds JD and dX
-            ' holds frequency. chartAmplitude_MouseMove does the same.
-            chartFreq.ChartGroups.Group0.CoordToDataCoord(e.X, e.Y, dY, dX)
+            chartFreq.ChartGroups.Group0.CoordToDataCoord(e.X, e.Y, dX, dY)
 
-            parent.pnlChartValue.Text = "JD = " & Format(dY, "#0.0000") & ", Freq = " & Format(dX, "#0.000")
+            parent.pnlChartValue.Text = "JD = " & Format(dX, "#0.0000") & ", Freq = " & Format(dY, "#0.000")
         Catch ex As Exception
         End Try
     End Sub
@@ -490,9 +488,9 @@ Public Class frmAnalysis2
             Dim parent As frmMain = CType(Me.MdiParent, frmMain)
 
             Dim dX As Double, dY As Double
-            chartAmplitude.ChartGroups.Group0.CoordToDataCoord(e.X, e.Y, dY, dX)
+            chartAmplitude.ChartGroups.Group0.CoordToDataCoord(e.X, e.Y, dX, dY)
 
-            parent.pnlChartValue.Text = "JD = " & Format(dY, "#0.0000") & ", Amp = " & Format(dX, "#0.000")
+            parent.pnlChartValue.Text = "JD = " & Format(dX, "#0.0000") & ", Amp = " & Format(dY, "#0.000")
         Catch ex As Exception
         End Try
     End Sub
@@ -501,25 +499,23 @@ Public Class frmAnalysis2
         ' This keeps the last labelled point between clicks. Labels are cleared before the check,
         ' so a second click on the same point leaves it unlabelled until a different point is
         ' clicked.
-        Static m_last_rect_coord1 As Integer = -1
+        Static m_lastPoint As Integer = -1
         Try
-            Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
-            ' The value returned in nSeriesIndex is used below as the point index into Times and
-            ' Data, and as the label's point.
-            chartObs.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)
+            Dim nDistance As Integer, nPointIndex As Integer, nSeriesIndex As Integer
+            chartObs.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nSeriesIndex, nPointIndex, nDistance)
             chartObs.ChartLabels.LabelsCollection.Clear()
 
             ' A value of -1 means no data point was found near the click.
-            If nSeriesIndex > -1 Then
-                Dim dJD As Double = mAnalysis.Observations.Times(nSeriesIndex)
-                Dim dMag As Double = mAnalysis.Observations.Data(nSeriesIndex)
+            If nPointIndex > -1 Then
+                Dim dJD As Double = mAnalysis.Observations.Times(nPointIndex)
+                Dim dMag As Double = mAnalysis.Observations.Data(nPointIndex)
 
-                If m_last_rect_coord1 <> nSeriesIndex Then
+                If m_lastPoint <> nPointIndex Then
                     Dim msg As String = "JD = " & vbTab & vbTab & Format(dJD, "#0.0000") & vbCrLf & _
                                         "Mag = " & vbTab & Format(dMag, "#0.000")
 
-                    ShowLabel(chartObs, msg, nSeriesIndex)
-                    m_last_rect_coord1 = nSeriesIndex
+                    ShowLabel(chartObs, msg, nPointIndex)
+                    m_lastPoint = nPointIndex
 
                 End If
             End If
@@ -532,23 +528,23 @@ Public Class frmAnalysis2
     End Sub
 
     Private Sub chartAmplitude_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartAmplitude.MouseUp
-        Static m_last_rect_coord2 As Integer = -1
+        Static m_lastPoint As Integer = -1
         Try
-            Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
-            chartAmplitude.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)
+            Dim nDistance As Integer, nPointIndex As Integer, nSeriesIndex As Integer
+            chartAmplitude.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nSeriesIndex, nPointIndex, nDistance)
 
             chartAmplitude.ChartLabels.LabelsCollection.Clear()
 
-            If nSeriesIndex > -1 Then
-                Dim dJD As Double = mAnalysis.CurrentResults.MaxTimes(nSeriesIndex)
-                Dim dAmol As Double = mAnalysis.CurrentResults.MaxAmp(nSeriesIndex)
+            If nPointIndex > -1 Then
+                Dim dJD As Double = mAnalysis.CurrentResults.MaxTimes(nPointIndex)
+                Dim dAmp As Double = mAnalysis.CurrentResults.MaxAmp(nPointIndex)
 
-                If m_last_rect_coord2 <> nSeriesIndex Then
+                If m_lastPoint <> nPointIndex Then
                     Dim msg As String = "JD = " & Format(dJD, "#0.0000") & vbCrLf & _
-                                        "Ampl = " & Format(dAmol, "#0.000")
+                                        "Ampl = " & Format(dAmp, "#0.000")
 
-                    ShowLabel(chartAmplitude, msg, nSeriesIndex)
-                    m_last_rect_coord2 = nSeriesIndex
+                    ShowLabel(chartAmplitude, msg, nPointIndex)
+                    m_lastPoint = nPointIndex
 
                 End If
             End If
@@ -558,19 +554,19 @@ Public Class frmAnalysis2
         End Try
     End Sub
     Private Sub chartFreq_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartFreq.MouseUp
-        Static m_last_rect_coord3 As Integer = -1
+        Static m_lastPoint As Integer = -1
         Try
-            Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
-            chartFreq.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)
+            Dim nDistance As Integer, nPointIndex As Integer, nSeriesIndex As Integer
+            chartFreq.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nSeriesIndex, nPointIndex, nDistance)
 
             chartFreq.ChartLabels.LabelsCollection.Clear()
 
-            If nSeriesIndex > -1 Then
-                Dim dJD As Double = mAnalysis.CurrentResults.MaxTimes(nSeriesIndex)
-                Dim dFreq As Double = mAnalysis.CurrentResults.MaxFreq(nSeriesIndex)
+            If nPointIndex > -1 Then
+                Dim dJD As Double = mAnalysis.CurrentResults.MaxTimes(nPointIndex)
+                Dim dFreq As Double = mAnalysis.CurrentResults.MaxFreq(nPointIndex)
 
 
-                If m_last_rect_coord3 <> nSeriesIndex Then
+                If m_lastPoint <> nPointIndex Then
                     Dim msg As String = "JD = " & Format(dJD, "#0.0000") & vbCrLf & _
                                         "Freq = " & Format(dFreq, "#0.0000")
 
@@ -579,8 +575,8 @@ Public Class frmAnalysis2
                         msg = msg & vbCrLf & "Per = " & Format(1 / dFreq, "#0.0000")
                     End If
 
-                    ShowLabel(chartFreq, msg, nSeriesIndex)
-                    m_last_rect_coord3 = nSeriesIndex
+                    ShowLabel(chartFreq, msg, nPointIndex)
+                    m_lastPoint = nPointIndex
 
                 End If
             End If
@@ -591,18 +587,18 @@ Public Class frmAnalysis2
 
     End Sub
     Private Sub chartPeriod_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartPeriod.MouseUp
-        Static m_last_rect_coord4 As Integer = -1
+        Static m_lastPoint As Integer = -1
         Try
-            Dim nObsIndex As Integer, nSeriesIndex As Integer, nGroupIndex As Integer
-            chartPeriod.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nGroupIndex, nSeriesIndex, nObsIndex)
+            Dim nDistance As Integer, nPointIndex As Integer, nSeriesIndex As Integer
+            chartPeriod.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, nSeriesIndex, nPointIndex, nDistance)
             chartPeriod.ChartLabels.LabelsCollection.Clear()
 
-            If nSeriesIndex > -1 Then
-                Dim dJD As Double = mAnalysis.CurrentResults.MaxTimes(nSeriesIndex)
-                Dim dPer As Double = mAnalysis.CurrentResults.MaxPeriod(nSeriesIndex)
+            If nPointIndex > -1 Then
+                Dim dJD As Double = mAnalysis.CurrentResults.MaxTimes(nPointIndex)
+                Dim dPer As Double = mAnalysis.CurrentResults.MaxPeriod(nPointIndex)
 
 
-                If m_last_rect_coord4 <> nSeriesIndex Then
+                If m_lastPoint <> nPointIndex Then
                     Dim msg As String = "JD = " & Format(dJD, "#0.0000") & vbCrLf & _
                                         "Per = " & Format(dPer, "#0.000")
 
@@ -610,8 +606,8 @@ Public Class frmAnalysis2
                     If dPer > 0 Then
                         msg = msg & vbCrLf & "Freq = " & Format(1 / dPer, "#0.000000")
                     End If
-                    ShowLabel(chartPeriod, msg, nSeriesIndex)
-                    m_last_rect_coord4 = nSeriesIndex
+                    ShowLabel(chartPeriod, msg, nPointIndex)
+                    m_lastPoint = nPointIndex
 
                 End If
             End If
@@ -643,8 +639,8 @@ Public Class frmAnalysis2
     End Sub
 
     Private Sub chartRENTETEC_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chartRENTETEC.MouseUp
-        Static m_last_row4 As Integer = -1
-        Static m_last_col4 As Integer = -1
+        Static m_lastRow As Integer = -1
+        Static m_lastCol As Integer = -1
 
         Try
             Dim row As Integer, col As Integer, x As Double, y As Double, period As Double, amp As Double
@@ -653,7 +649,7 @@ Public Class frmAnalysis2
             chartRENTETEC.ChartGroups(0).ChartData.CoordToDataCoord(e.X, e.Y, x, y, amp)
 
 
-            chartRENTETEC.ChartGroups(0).ChartData.CoordToDataIndex(e.X, e.Y, row, col)
+            chartRENTETEC.ChartGroups(0).ChartData.CoordToDataIndex(e.X, e.Y, col, row)
             chartRENTETEC.ChartLabels.LabelsCollection.Clear()
 
             ' When the frequency is zero or less, period stays 0 and is shown as 0.
@@ -663,7 +659,7 @@ Public Class frmAnalysis2
 
             ' A new label appears only when the row or the column differs from the last
             ' labelled cell, and both are zero or more.
-            If (m_last_row4 <> row Or m_last_col4 <> col) And row > -1 And col > -1 Then
+            If (m_lastRow <> row Or m_lastCol <> col) And row > -1 And col > -1 Then
 
                 Dim oLabel As C1.Win.C1Chart3D.Chart3DLabel = chartRENTETEC.ChartLabels.AddNewLabel()
 
@@ -675,8 +671,8 @@ Public Class frmAnalysis2
 
                     .AttachMethod = C1.Win.C1Chart3D.AttachMethodEnum.DataIndex
                     .AttachMethodData.SeriesIndex = 0
-                    .AttachMethodData.Row = col
-                    .AttachMethodData.Column = row
+                    .AttachMethodData.Row = row
+                    .AttachMethodData.Column = col
 
 
                     .Connected = True
@@ -688,8 +684,8 @@ Public Class frmAnalysis2
 
                 End With
 
-                m_last_row4 = row
-                m_last_col4 = col
+                m_lastRow = row
+                m_lastCol = col
 
             End If
 

@@ -210,10 +210,10 @@ Namespace C1.Win.C1Chart
         End Sub
 
         ''' <summary>Gives in pointIndex the index of the series-0 point nearest the mouse, -1 when none is near.</summary>
-        Public Sub CoordToDataIndex(ByVal x As Integer, ByVal y As Integer, ByVal focus As CoordinateFocusEnum, ByRef groupIndex As Integer, ByRef pointIndex As Integer, ByRef seriesIndex As Integer)
+        Public Sub CoordToDataIndex(ByVal x As Integer, ByVal y As Integer, ByVal focus As CoordinateFocusEnum, ByRef seriesIndex As Integer, ByRef pointIndex As Integer, ByRef distance As Integer)
             mChart.Sync()
-            groupIndex = 0
             seriesIndex = 0
+            distance = 0
             pointIndex = -1
             Dim nearest As CurveItem = Nothing
             If mChart.GraphPane.CurveList.Count = 0 OrElse Not mChart.GraphPane.FindNearestPoint(New PointF(x, y), mChart.GraphPane.CurveList(0), nearest, pointIndex) Then pointIndex = -1

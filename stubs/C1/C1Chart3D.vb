@@ -194,13 +194,13 @@ Namespace C1.Win.C1Chart3D
             If i >= 0 Then dataZ = mSet.Values(i, j)
         End Sub
 
-        ''' <summary>The cell's first and second index under the mouse, both -1 outside the grid.</summary>
-        Public Sub CoordToDataIndex(ByVal x As Integer, ByVal y As Integer, ByRef first As Integer, ByRef second As Integer)
-            first = -1 : second = -1
+        ''' <summary>The cell's column (first index) and row (second index) under the mouse, both -1 outside the grid.</summary>
+        Public Sub CoordToDataIndex(ByVal x As Integer, ByVal y As Integer, ByRef columnIndex As Integer, ByRef rowIndex As Integer)
+            columnIndex = -1 : rowIndex = -1
             Dim r As Rectangle = mChart.PlotRect
             If mSet Is Nothing OrElse Not r.Contains(x, y) Then Return
-            first = Math.Min(mSet.Values.GetLength(0) - 1, (x - r.Left) * mSet.Values.GetLength(0) \ r.Width)
-            second = Math.Min(mSet.Values.GetLength(1) - 1, (r.Bottom - 1 - y) * mSet.Values.GetLength(1) \ r.Height)
+            columnIndex = Math.Min(mSet.Values.GetLength(0) - 1, (x - r.Left) * mSet.Values.GetLength(0) \ r.Width)
+            rowIndex = Math.Min(mSet.Values.GetLength(1) - 1, (r.Bottom - 1 - y) * mSet.Values.GetLength(1) \ r.Height)
         End Sub
     End Class
 
