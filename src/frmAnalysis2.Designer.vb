@@ -51,7 +51,7 @@ Partial Class frmAnalysis2
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents lblNbrOfDataPoints As System.Windows.Forms.Label
     Friend WithEvents lblFromJD As System.Windows.Forms.Label
-    Friend WithEvents lbToJD As System.Windows.Forms.Label
+    Friend WithEvents lblToJD As System.Windows.Forms.Label
     Friend WithEvents lblAverage As System.Windows.Forms.Label
     Friend WithEvents lblStd As System.Windows.Forms.Label
     Friend WithEvents C1CommandLink3 As C1.Win.C1Command.C1CommandLink
@@ -111,7 +111,7 @@ Partial Class frmAnalysis2
         Me.Label3 = New System.Windows.Forms.Label
         Me.lblFromJD = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
-        Me.lbToJD = New System.Windows.Forms.Label
+        Me.lblToJD = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
         Me.lblAverage = New System.Windows.Forms.Label
         Me.Label21 = New System.Windows.Forms.Label
@@ -227,7 +227,7 @@ Partial Class frmAnalysis2
         Me.gbStat.Controls.Add(Me.Label3)
         Me.gbStat.Controls.Add(Me.lblFromJD)
         Me.gbStat.Controls.Add(Me.Label4)
-        Me.gbStat.Controls.Add(Me.lbToJD)
+        Me.gbStat.Controls.Add(Me.lblToJD)
         Me.gbStat.Controls.Add(Me.Label5)
         Me.gbStat.Controls.Add(Me.lblAverage)
         Me.gbStat.Controls.Add(Me.Label21)
@@ -281,13 +281,13 @@ Partial Class frmAnalysis2
         Me.Label4.TabIndex = 4
         Me.Label4.Text = "To JD:"
         '
-        'lbToJD
+        'lblToJD
         '
-        Me.lbToJD.Location = New System.Drawing.Point(118, 72)
-        Me.lbToJD.Name = "lbToJD"
-        Me.lbToJD.Size = New System.Drawing.Size(76, 16)
-        Me.lbToJD.TabIndex = 5
-        Me.lbToJD.Text = ""
+        Me.lblToJD.Location = New System.Drawing.Point(118, 72)
+        Me.lblToJD.Name = "lblToJD"
+        Me.lblToJD.Size = New System.Drawing.Size(76, 16)
+        Me.lblToJD.TabIndex = 5
+        Me.lblToJD.Text = ""
         '
         'Label5
         '

@@ -141,7 +141,7 @@ Public Class frmAnalysis2
             With mAnalysis.Observations
                 lblNbrOfDataPoints.Text = .NbrOfDataPoints
                 lblFromJD.Text = Format(.FromJD, "#0.0000")
-                lbToJD.Text = Format(.ToJD, "#0.0000")
+                lblToJD.Text = Format(.ToJD, "#0.0000")
                 lblAverage.Text = Format(.Mean, "#0.0000")
                 lblStd.Text = Format(.Std, "#0.0000")
                 lblTimeBetweenObs.Text = Format(.AvgTimeBetweenObs, "#0.0000")
@@ -262,7 +262,7 @@ Public Class frmAnalysis2
         ShowLines = cmdUseLines.Checked
     End Sub
 
-    Private Sub btnFullScreen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFullScreen.Click
+    Private Sub btnFullScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFullScreen.Click
         Dim f As New frmFullScreen
         f.Analysis = Analysis
         f.RENTETECData = mRENTETEC
@@ -773,7 +773,7 @@ Public Class frmAnalysis2
                 mAnalysis.Observations.SelectionStat(fromJD, toJD, nCount, mean, std, timeInterval)
                 lblNbrOfDataPoints.Text = nCount
                 lblFromJD.Text = Format(fromJD, "#0.0000")
-                lbToJD.Text = Format(toJD, "#0.0000")
+                lblToJD.Text = Format(toJD, "#0.0000")
                 lblAverage.Text = Format(mean, "#0.0000")
                 lblStd.Text = Format(std, "#0.0000")
                 lblTimeBetweenObs.Text = Format(timeInterval, "#0.0000")
