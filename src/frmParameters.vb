@@ -166,13 +166,13 @@ Public Class frmParameters
 
                 'The number of timepoints within a particular range are counted.
                 Dim TotPointCt As Integer
-                Dim J05_V As Integer
+                Dim i As Integer
 
-                For J05_V = 0 To CInt(MaxLimits - 1)
-                    If mAnalysis.Observations.Times(J05_V) >= JDlower And mAnalysis.Observations.Times(J05_V) <= JDupper Then
+                For i = 0 To CInt(MaxLimits - 1)
+                    If mAnalysis.Observations.Times(i) >= JDlower And mAnalysis.Observations.Times(i) <= JDupper Then
                         TotPointCt = TotPointCt + 1
                     End If
-                Next J05_V
+                Next i
 
                 'The time span is calculated and used to estimate an appropriate upper
                 'frequency.
@@ -190,14 +190,12 @@ Public Class frmParameters
                 Dim Low100th As Double
                 Low100th = HighFreq / 100.0#
                 SpecRound(Low100th)
-                Dim lowfreq1 As Double
-                Dim lowfreq2 As Double
+                Dim lowfreq As Double
 
                 ' Low frequency and step share one value; 0.37 gives 0.002, and HighFreq becomes
                 ' 0.002 × 185 = 0.37.
-                lowfreq1 = Low100th
-                lowfreq2 = Low100th
-                HighFreq = lowfreq1 * Int(HighFreq / lowfreq1 + 0.5)
+                lowfreq = Low100th
+                HighFreq = lowfreq * Int(HighFreq / lowfreq + 0.5)
 
                 'The timestep is calculated.  By dividing the total time by 50,
                 'approximately 50 timesteps make up the RENTETEC time increment.
@@ -224,7 +222,7 @@ Public Class frmParameters
                 txtTimeStep.Text = CStr(TimeStep)
 
                 'The starting RENTETEC frequency deemed appropriate is displayed.
-                txtLowFreq.Text = CStr(lowfreq2)
+                txtLowFreq.Text = CStr(lowfreq)
 
                 'The calculated upper frequency parameter will give a frequency which
                 'is an integral multiple of the starting frequency. This calculated value is
@@ -240,7 +238,7 @@ Public Class frmParameters
                 'just above the peaks on the generated graphs.
 
                 txtHighFreq.Text = CStr(HighFreq)
-                txtFreqStep.Text = CStr(lowfreq1)
+                txtFreqStep.Text = CStr(lowfreq)
                 txtConst.Text = CStr(0.0125)
             End If
 

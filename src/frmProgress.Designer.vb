@@ -18,12 +18,12 @@ Partial Class frmProgress
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents prgBar As System.Windows.Forms.ProgressBar
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label
         Me.prgBar = New System.Windows.Forms.ProgressBar
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -42,19 +42,19 @@ Partial Class frmProgress
         Me.prgBar.Step = 1
         Me.prgBar.TabIndex = 1
         '
-        'Button1
+        'btnClose
         '
-        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Button1.Location = New System.Drawing.Point(208, 56)
-        Me.Button1.Name = "Button1"
-        Me.Button1.TabIndex = 56
-        Me.Button1.Text = "Close"
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose.Location = New System.Drawing.Point(208, 56)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.TabIndex = 56
+        Me.btnClose.Text = "Close"
         '
         'frmProgress
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(292, 88)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.prgBar)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

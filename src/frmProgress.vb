@@ -12,15 +12,15 @@ Public Class frmProgress
 
     Private Sub frmProgress_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'After clicking OK in Parameter Specification
-        Dim J05_V As Integer
+        Dim i As Integer
         ' Runs in Load before the form is shown, so the bar appears full; it does not follow the
         ' analysis.
-        For J05_V = 0 To 100
-            prgBar.Value = J05_V
-        Next J05_V
+        For i = 0 To 100
+            prgBar.Value = i
+        Next i
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
         MessageBox.Show("The Countour Plot under the ""RENTETEC Analysis Results"" Tab is updated and shown, and a new entry appears in the list next to it.")
     End Sub
